@@ -82,4 +82,20 @@ Public Module Ui
         Return jp.pelrora.LabelPrintClient.Z01I01V01.Utility.MessageManger.GetMessage(id, args)
     End Function
 
+    ''' <summary>Types a value into a grid cell and commits it, as a person does (the blank new row is Rows.Count).</summary>
+    Public Sub TypeCell(ByVal grid As C1.Win.C1FlexGrid.C1FlexGrid, ByVal row As Integer, ByVal col As Integer, ByVal text As String)
+        grid.StartEditing(row, col)
+        grid.Editor.Text = text
+        grid.FinishEditing()
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>In a pick dialog, chooses the line whose first column is code and presses OK (Nothing: presses キャンセル).</summary>
+    Public Sub Pick(ByVal dialog As Form, ByVal code As String)
+        If code IsNot Nothing Then
+            dialog.Controls.OfType(Of ListView)().Single().Items.Cast(Of ListViewItem)().First(Function(i) i.Text = code).Selected = True
+        End If
+        dialog.Controls.OfType(Of Button)().First(Function(b) b.Text = If(code Is Nothing, "キャンセル", "OK")).PerformClick()
+    End Sub
+
 End Module
