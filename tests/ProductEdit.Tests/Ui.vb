@@ -10,9 +10,13 @@ Public Module Ui
 
     ''' <summary>Empties the tables the screen writes and returns the screen opened in the given mode.</summary>
     Public Function OpenScreen(ByVal mode As Integer, Optional ByVal preset As Action(Of ProductDataEditForm) = Nothing) As ProductDataEditForm
-        Sql("DELETE FROM T070GrpPdtMst; DELETE FROM T070PdtMst; DELETE FROM T070WrkTblFwdDat; DELETE FROM T070WrkToggleState")
+        Reset()
         Return Show(mode, preset)
     End Function
+
+    Public Sub Reset()
+        Sql("DELETE FROM T070GrpPdtMst; DELETE FROM T070PdtMst; DELETE FROM T070WrkTblFwdDat; DELETE FROM T070WrkToggleState")
+    End Sub
 
     ''' <summary>Opens the screen without touching the data.</summary>
     Public Function Show(ByVal mode As Integer, Optional ByVal preset As Action(Of ProductDataEditForm) = Nothing) As ProductDataEditForm
@@ -38,10 +42,11 @@ Public Module Ui
     End Function
 
     ''' <summary>Stores a single product of member 003 / ZCY / user 001 (CommonPdt 0: group is one space).</summary>
-    Public Sub AddProduct(ByVal code As String, ByVal name As String, Optional ByVal suryo As Integer = 1, Optional ByVal tanka As Integer = 100)
+    Public Sub AddProduct(ByVal code As String, ByVal name As String, Optional ByVal suryo As Integer = 1, Optional ByVal tanka As Integer = 100,
+                          Optional ByVal group As String = " ")
         Sql("INSERT INTO T070PdtMst (com_member_id, com_pc_id, login_group_id, login_user_id, shohin_cd, shohin_nm, shohin_kn," &
             " size_kbn, shohin_suryo, shohin_jyuryo, shohin_tanka, horei_sbt, waremono_kbn, shohin_biko01, tax_rate_kbn) VALUES" &
-            " ('003', 'ZCY', ' ', '001', '" & code & "', '" & name & "', 'カナ" & code & "', '02', " & suryo & ", 500, " & tanka & ", '1', '1', 'memo " & code & "', '2')")
+            " ('003', 'ZCY', '" & group & "', '001', '" & code & "', '" & name & "', 'カナ" & code & "', '02', " & suryo & ", 500, " & tanka & ", '1', '1', 'memo " & code & "', '2')")
     End Sub
 
     ''' <summary>
