@@ -387,14 +387,6 @@ Public Class C1FlexGrid
             MoveAcross()
             Return True
         End If
-        If Focused Then
-            Select Case keyData
-                Case Keys.Up : [Select](Math.Max(1, _row - 1), _col) : Return True
-                Case Keys.Down : [Select](Math.Min(Math.Max(1, ScrollRowCount), _row + 1), _col) : Return True
-                Case Keys.Left : [Select](_row, Math.Max(1, _col - 1)) : Return True
-                Case Keys.Right : [Select](_row, Math.Min(_cols.Count - 1, _col + 1)) : Return True
-            End Select
-        End If
         Return MyBase.ProcessCmdKey(msg, keyData)
     End Function
 
