@@ -391,10 +391,8 @@ Public Class ProductRegistrationService
         .rdoover_25kg_kbn.Checked = True
       End If
 
-      ' Only saki_commember_id is assigned here, without the pc and user parts that the
-      ' DataTable overload joins in. An item is selected only if its value equals this one
-      ' field.
-      .cmbSaki_com_member_id.SelectedValue = Core.ReplaceNullValueAsString(productRow.saki_commember_id, "")
+      .cmbSaki_com_member_id.SelectedValue = Core.ReplaceNullValueAsString(productRow.saki_commember_id, "") _
+                         & "," & Core.ReplaceNullValueAsString(productRow.saki_pc_id, "") & "," & Core.ReplaceNullValueAsString(productRow.saki_login_user_id, "")
 
       '商品備考01
       .txtshohin_biko01.Text = Core.ReplaceNullValueAsString(productRow.shohin_biko01, "")

@@ -30,6 +30,8 @@ Namespace Entity
             Public shitadumi_ng_kbn As String
             Public over_25kg_kbn As String
             Public saki_commember_id As String
+            Public saki_pc_id As String
+            Public saki_login_user_id As String
             Public shohin_biko01 As String
             Public shohin_biko02 As String
             Public shohin_biko03 As String

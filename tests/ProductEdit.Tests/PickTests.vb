@@ -10,11 +10,13 @@ Public Class PickTests
         Try
             AddProduct("A001", "部品一", 4, 100)
             AddProduct("A002", "部品二", 6, 250)
+            Sql("UPDATE T070PdtMst SET saki_commember_id = '102', saki_pc_id = 'PC2', saki_login_user_id = '005' WHERE shohin_cd = 'A002'")
             WithDialogs(Sub() form.btnshohin_cd.PerformClick(), Sub(f) Pick(f, "A002"))
             Assert.Equal({"A002", "部品二", "カナA002", "6", "500", "250", "memo A002"},
                          {form.txtshohin_cd.Text, form.txtshohin_nm.Text, form.txtshohin_kn.Text, form.txtshohin_suryo.Text,
                           form.txtshohin_jyuryo.Text, form.txtshohin_tanka.Text, form.txtshohin_biko01.Text})
-            Assert.Equal({"02", "2"}, {form.cmbsize_kbn.SelectedValue, form.cmbtax_rate_kbn.SelectedValue})
+            Assert.Equal({"02", "2", "102,PC2,005"},
+                         {form.cmbsize_kbn.SelectedValue, form.cmbtax_rate_kbn.SelectedValue, form.cmbSaki_com_member_id.SelectedValue})
             Assert.True(form.rdohorei_sbt1.Checked AndAlso form.rdowaremono_kbn1.Checked AndAlso form.rdobinrui_kbn.Checked)
 
             WithDialogs(Sub() form.btnshohin_cd.PerformClick(), Sub(f) Pick(f, Nothing))
