@@ -585,6 +585,7 @@ Public Class ProductDataAccess
                 sql.AppendLine("," & SqlHelper.ConvertSqlDate())
                 sql.AppendLine(")")
 
+                If query IsNot Nothing Then query.Dispose()
                 query = dAccess.CreatePreparedQuery(sql.ToString)
                 query.ExecuteNoQuery()
                 entry_seq += 1

@@ -456,7 +456,6 @@ Partial Public Class ProductDataEditForm
                     service.InsertData()
                     ' Only the insert closes the dialog. After an update the form stays open for
                     ' further paging.
-                    Me.DialogResult = DialogResult.OK
                     Me.Close()
                 Case 2
                     'UPDATE

@@ -281,6 +281,7 @@ Partial Public Class ProductDataEditForm
             If subForm.showSubDialog(subdata) = Windows.Forms.DialogResult.OK Then
                 service.SetFormData(subdata)
             End If
+            subForm.Dispose()
         ElseIf Shohin_Type = 2 Then
             Dim NamesubForm As New SubNameSelForm(SubNameSelForm.DIALOG_TYPE.SCRN_N05P01V01)
             If NamesubForm.ShowDialog = Windows.Forms.DialogResult.OK Then
@@ -301,6 +302,7 @@ Partial Public Class ProductDataEditForm
                 cmbtax_rate_kbn.SelectedValue = String.Empty
 
             End If
+            NamesubForm.Dispose()
         End If
     End Sub
 

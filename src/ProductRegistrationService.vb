@@ -656,10 +656,8 @@ Public Class ProductRegistrationService
       row.Item("shitadumi_ng_kbn") = shitadumi_ng_kbnVal
 
       '25kg以下区分(ラジオボタン)
-      row.Item("over_25kg_kbn") = String.Empty
+      row.Item("over_25kg_kbn") = If(.rdoover_25kg_kbn0.Checked, "0", If(.rdoover_25kg_kbn1.Checked, "1", String.Empty))
 
-      ' over_25kg_kbn, set just above, is always stored as String.Empty, whatever its radio
-      ' buttons show.
       Dim tmpSaki_com_member_idVal As String = DBHelper.GetString(.cmbSaki_com_member_id.SelectedValue)
       If Not tmpSaki_com_member_idVal.Equals(String.Empty) Then
         ' The value must split into at least three parts; fewer raises an exception before the
@@ -910,6 +908,8 @@ Public Class ProductRegistrationService
       messageParamsI(0) = "商品"
       'データベース数値文字列の取得
       MessageBox.Show(MessageManger.GetMessage(messageIdI, messageParamsI), "情報", MessageBoxButtons.OK, MessageBoxIcon.Information)
+      ' Only a committed insert tells the calling screen OK.
+      m_form.DialogResult = DialogResult.OK
 
     Catch ex As Exception
       'データベース文字列の取得

@@ -21,6 +21,7 @@ Public Class EditModeTests
     <Fact>
     Public Sub PagesThroughTheStagedProductsAndUpdatesThem()
         Stage(" ", "001")
+        Sql("UPDATE T070PdtMst SET over_25kg_kbn = '1' WHERE shohin_cd = 'P2'")
         Dim form = Show(2)
         Try
             Assert.Equal({"【修正】", "P1", "通常商品"}, {form.lblMode.Text, form.txtshohin_cd.Text, form.lblSetShohin.Text})
@@ -31,7 +32,7 @@ Public Class EditModeTests
             form.txtshohin_nm.Text = "新しい名前"
             form.txtshohin_tanka.Text = "1500"
             Assert.Equal({Msg("I0742010010", "商品"), Msg("I0742010013", "商品")}, WithMessages(Sub() form.btnSubmit.PerformClick()))
-            Assert.Equal({"新しい名前", 1500}, Query("SELECT shohin_nm, shohin_tanka FROM T070PdtMst WHERE shohin_cd = 'P2'").Rows(0).ItemArray)
+            Assert.Equal({"新しい名前", 1500, "1"}, Query("SELECT shohin_nm, shohin_tanka, over_25kg_kbn FROM T070PdtMst WHERE shohin_cd = 'P2'").Rows(0).ItemArray)
 
             form.btnNext.PerformClick()
             Assert.Equal({"S1", "セット商品", "5"}, {form.txtshohin_cd.Text, form.lblSetShohin.Text, form.lblSum.Text})

@@ -107,6 +107,7 @@ Public Class NewProductTests
             Dim texts = WithMessages(Sub() form.btnSubmit.PerformClick())
             Assert.Equal({Msg("I0742010009", "商品"), Msg("E0742019013", "商品")}, texts)
             Assert.Empty(Query("SELECT * FROM T070PdtMst WHERE shohin_cd = 'S100'").Rows)
+            Assert.NotEqual(DialogResult.OK, form.DialogResult)
         Finally
             Sql("ALTER TABLE T070GrpPdtMst DROP CONSTRAINT test_small")
             form.Close()
