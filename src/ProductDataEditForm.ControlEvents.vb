@@ -99,7 +99,7 @@ Partial Public Class ProductDataEditForm
         frgGrid.RemoveItem(row)
 
         ' Called after RemoveItem, so it runs against the grid without the removed row.
-        service.SetlblNum()
+        service.SetlblSum()
 
         ' The grid is rebuilt after every removal.
         InitializeGrid()
@@ -107,7 +107,7 @@ Partial Public Class ProductDataEditForm
 
 
     '手込め差し込みグリッドボタン描画
-    Private Sub FlexGridEx1_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles frgGrid.Paint
+    Private Sub frgGrid_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles frgGrid.Paint
         ' _hostedControls must be assigned before the first paint. For Each over Nothing throws.
         For Each btnContrl As HostedControlClass In _hostedControls
             btnContrl.UpdatePosition()
@@ -115,7 +115,7 @@ Partial Public Class ProductDataEditForm
     End Sub
 
     '行追加後のイベント
-    Private Sub FlexGridEx1_AfterAddRow(ByVal sender As System.Object, ByVal e As C1.Win.C1FlexGrid.RowColEventArgs) Handles frgGrid.AfterAddRow
+    Private Sub frgGrid_AfterAddRow(ByVal sender As System.Object, ByVal e As C1.Win.C1FlexGrid.RowColEventArgs) Handles frgGrid.AfterAddRow
         '行追加時に商品数量を0で初期化する
         If Core.ReplaceNullValueAsString(frgGrid.Rows(e.Row)("setshohin_suryo"), "") = "" Then
             ' A row is set to 0 only when it arrives empty, so a quantity supplied with the new
@@ -124,12 +124,12 @@ Partial Public Class ProductDataEditForm
         End If
         ' The grid is rebuilt after the quantity default is set.
         InitializeGrid()
-        service.SetlblNum()
+        service.SetlblSum()
     End Sub
-    Private Sub FlexGridEx1_AfterEdit(sender As System.Object, e As C1.Win.C1FlexGrid.RowColEventArgs) Handles frgGrid.AfterEdit
-        ' Only edits in grid column 9 trigger SetlblNum.
+    Private Sub frgGrid_AfterEdit(sender As System.Object, e As C1.Win.C1FlexGrid.RowColEventArgs) Handles frgGrid.AfterEdit
+        ' Only edits in grid column 9 trigger SetlblSum.
         If e.Col = 9 Then
-            service.SetlblNum()
+            service.SetlblSum()
         End If
     End Sub
 
@@ -427,7 +427,7 @@ Partial Public Class ProductDataEditForm
 
 #End Region
 
-    Public Shared Function GetCodeList2(ByVal syscode1 As String) As Hashtable
+    Public Shared Function GetCodeMap(ByVal syscode1 As String) As Hashtable
         Dim table As System.Data.DataTable
         Dim hCode As Hashtable = Nothing
 

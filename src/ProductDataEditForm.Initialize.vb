@@ -42,7 +42,7 @@ Partial Public Class ProductDataEditForm
         ' button to the cell.
         Column.ComboList = "|..."
         '消費税率区分
-        CType(frgGrid.Cols("tax_rate_kbn"), Column).DataMap = GetCodeList2("消費税率区分")
+        CType(frgGrid.Cols("tax_rate_kbn"), Column).DataMap = GetCodeMap("消費税率区分")
     End Sub
 
 #Region "Properties"
@@ -109,15 +109,15 @@ Partial Public Class ProductDataEditForm
     ''' <summary>
     ''' 消費税率区分
     ''' </summary>
-    Dim tax_rate_kbnFlg As String = String.Empty
+    Dim _tax_rate_kbn As String = String.Empty
     Public Property tax_rate_kbn() As String
         Get
             ' This value is kept apart from cmbtax_rate_kbn and does not follow later changes to
             ' the combo.
-            Return tax_rate_kbnFlg
+            Return _tax_rate_kbn
         End Get
         Set(ByVal Value As String)
-            tax_rate_kbnFlg = Value
+            _tax_rate_kbn = Value
         End Set
     End Property
 
@@ -299,8 +299,8 @@ Partial Public Class ProductDataEditForm
 
         ' A tax_rate_kbn set by the caller overrides the default above. It is read only here, so
         ' it must be set before the form loads.
-        If tax_rate_kbnFlg <> "" Then
-            cmbtax_rate_kbn.SelectedValue = ReplaceNullValueAsString(tax_rate_kbnFlg, "").Trim
+        If _tax_rate_kbn <> "" Then
+            cmbtax_rate_kbn.SelectedValue = ReplaceNullValueAsString(_tax_rate_kbn, "").Trim
         End If
 
         _functions.SetControlStatus(ProcessMode)
@@ -430,26 +430,26 @@ Partial Public Class ProductDataEditForm
             Exit Sub
         End If
 
-        ' If ProcessMode is neither 1 nor 2, tf stays False and nothing is saved.
-        Dim tf As Boolean = False
+        ' If ProcessMode is neither 1 nor 2, confirmed stays False and nothing is saved.
+        Dim confirmed As Boolean = False
         If Z01I01V01.Configuration.SystemContext.AllowConfirmMsg Then
             Select Case ProcessMode
                 Case 1
-                    tf = (MessageBox.Show(MessageManger.GetMessage("I0742010009", New String() {"商品"}) _
+                    confirmed = (MessageBox.Show(MessageManger.GetMessage("I0742010009", New String() {"商品"}) _
                                            , "情報", MessageBoxButtons.OKCancel, _
                                            MessageBoxIcon.Question) = DialogResult.OK)
                 Case 2
-                    tf = (MessageBox.Show(MessageManger.GetMessage("I0742010010", New String() {"商品"}) _
+                    confirmed = (MessageBox.Show(MessageManger.GetMessage("I0742010010", New String() {"商品"}) _
                                            , "情報", MessageBoxButtons.OKCancel, _
                                            MessageBoxIcon.Question) = DialogResult.OK)
             End Select
         Else
             ' When confirmation messages are turned off, the save proceeds without asking.
-            tf = True
+            confirmed = True
         End If
 
 
-        If tf Then
+        If confirmed Then
             Select Case ProcessMode
                 Case 1
                     'INSERT

@@ -70,15 +70,15 @@ Public Class ProductRegistrationService
     ''' <remarks></remarks>
     Public com_pc_id As String
     ''' <summary>
-    ''' ログイングループＩＤ
+    ''' ログイングループ名
     ''' </summary>
     ''' <remarks></remarks>
-    Public login_group_id As String
+    Public login_group_nm As String
     ''' <summary>
-    ''' ログインユーザーＩＤ
+    ''' ログインユーザー名
     ''' </summary>
     ''' <remarks></remarks>
-    Public login_user_id As String
+    Public login_user_nm As String
   End Structure
   ''' <summary>
   ''' Heads is filled once in the constructor and read by SetHeadData.
@@ -101,12 +101,11 @@ Public Class ProductRegistrationService
     Me.keys.login_group_id = Z01I01V01.Configuration.SystemContext.LoginGroupID
     Me.keys.login_user_id = Z01I01V01.Configuration.SystemContext.LoginUserID
 
-    ' The header copy puts LoginGroupNM and LoginUserNM into the id-named fields, while keys
-    ' holds the ID properties. SetHeadData shows these header values.
+    ' SetHeadData shows these header values.
     Heads.com_member_id = Z01I01V01.Configuration.SystemContext.ComMemberID
     Heads.com_pc_id = Z01I01V01.Configuration.SystemContext.ComPcID
-    Heads.login_group_id = Z01I01V01.Configuration.SystemContext.LoginGroupNM
-    Heads.login_user_id = Z01I01V01.Configuration.SystemContext.LoginUserNM
+    Heads.login_group_nm = Z01I01V01.Configuration.SystemContext.LoginGroupNM
+    Heads.login_user_nm = Z01I01V01.Configuration.SystemContext.LoginUserNM
 
     'エンティティのインスタンスを生成
     Ent = New ProductDataAccess(argForm)
@@ -133,8 +132,8 @@ Public Class ProductRegistrationService
       End If
 
       .lblCom_member_id.Text = Heads.com_member_id
-      .lblLogin_group_id.Text = Heads.login_group_id
-      .lblLogin_user_id.Text = Heads.login_user_id
+      .lblLogin_group_id.Text = Heads.login_group_nm
+      .lblLogin_user_id.Text = Heads.login_user_nm
     End With
   End Sub
 
@@ -495,7 +494,7 @@ Public Class ProductRegistrationService
   ''' that are not yet saved. Row 0 is the header, and column 9 is the quantity column, the same
   ''' index GetGridData reads.
   ''' </summary>
-  Public Sub SetlblNum()
+  Public Sub SetlblSum()
     Dim intSum As Long = 0
     'ヘッダを除く
     For intRow As Integer = 1 To m_form.frgGrid.Rows.Count - 1
