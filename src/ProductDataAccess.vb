@@ -49,10 +49,9 @@ Public Class ProductDataAccess
         sql.AppendLine(" WHERE 1 = 1             ")
 
         sql.AppendLine(" AND WK.machine_id = " & SqlHelper.GetSqlCharForString(machineID))
-        ' This process id literal limits the work rows to this screen. It is repeated in
-        ' GetShohinData, and both copies must equal the value used where the work rows are
-        ' written, or nothing matches.
-        sql.AppendLine(" AND WK.process_id = " & SqlHelper.GetSqlCharForString("420107M08P01V01"))
+        ' The process id limits the work rows to this screen. It must equal the value used
+        ' where the work rows are written, or nothing matches.
+        sql.AppendLine(" AND WK.process_id = " & SqlHelper.GetSqlCharForString(ProductDataEditForm.FORM_ID))
 
         ' The work table carries the master key in value01 to value05, in the order member,
         ' PC, group, user, product code. Reordering either side breaks the join.
@@ -138,7 +137,7 @@ Public Class ProductDataAccess
         sql.AppendLine(" WHERE 1 = 1             ")
 
         sql.AppendLine(" AND WK.machine_id = " & SqlHelper.GetSqlCharForString(machineID))
-        sql.AppendLine(" AND WK.process_id = " & SqlHelper.GetSqlCharForString("420107M08P01V01"))
+        sql.AppendLine(" AND WK.process_id = " & SqlHelper.GetSqlCharForString(ProductDataEditForm.FORM_ID))
 
         sql.AppendLine(" AND MK.com_member_id = WK.value01  ")
         sql.AppendLine(" AND MK.com_pc_id = WK.value02  ")

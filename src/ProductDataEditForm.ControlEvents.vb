@@ -337,29 +337,25 @@ Partial Public Class ProductDataEditForm
 
         ' True means expanded. The screen ID and box names must match those used in
         ' SaveToggleStatus.
-        Dim c1 As Boolean = T070WrkToggleState.GetToggleState("420107M08P01V01", "CollapseGroupBox1")
-        If c1 = True Then
+        If T070WrkToggleState.GetToggleState(FORM_ID, "CollapseGroupBox1") Then
             CollapseGroupBox1.Maxmize()
         Else
             CollapseGroupBox1.Minimize()
         End If
 
-        Dim c2 As Boolean = T070WrkToggleState.GetToggleState("420107M08P01V01", "CollapseGroupBox2")
-        If c2 = True Then
+        If T070WrkToggleState.GetToggleState(FORM_ID, "CollapseGroupBox2") Then
             CollapseGroupBox2.Maxmize()
         Else
             CollapseGroupBox2.Minimize()
         End If
 
-        Dim c3 As Boolean = T070WrkToggleState.GetToggleState("420107M08P01V01", "CollapseGroupBox3")
-        If c3 = True Then
+        If T070WrkToggleState.GetToggleState(FORM_ID, "CollapseGroupBox3") Then
             CollapseGroupBox3.Maxmize()
         Else
             CollapseGroupBox3.Minimize()
         End If
 
-        Dim c4 As Boolean = T070WrkToggleState.GetToggleState("420107M08P01V01", "CollapseGroupBox4")
-        If c4 = True Then
+        If T070WrkToggleState.GetToggleState(FORM_ID, "CollapseGroupBox4") Then
             CollapseGroupBox4.Maxmize()
         Else
             CollapseGroupBox4.Minimize()
@@ -375,27 +371,27 @@ Partial Public Class ProductDataEditForm
         ' A box showing the plus sign is collapsed and is saved as False, so SetToggleStatus
         ' minimizes it next time.
         If CollapseGroupBox1.collapseBox.IsPlus Then
-            T070WrkToggleState.SaveToggleState("420107M08P01V01", "CollapseGroupBox1", False)
+            T070WrkToggleState.SaveToggleState(FORM_ID, "CollapseGroupBox1", False)
         Else
-            T070WrkToggleState.SaveToggleState("420107M08P01V01", "CollapseGroupBox1", True)
+            T070WrkToggleState.SaveToggleState(FORM_ID, "CollapseGroupBox1", True)
         End If
 
         If CollapseGroupBox2.collapseBox.IsPlus Then
-            T070WrkToggleState.SaveToggleState("420107M08P01V01", "CollapseGroupBox2", False)
+            T070WrkToggleState.SaveToggleState(FORM_ID, "CollapseGroupBox2", False)
         Else
-            T070WrkToggleState.SaveToggleState("420107M08P01V01", "CollapseGroupBox2", True)
+            T070WrkToggleState.SaveToggleState(FORM_ID, "CollapseGroupBox2", True)
         End If
 
         If CollapseGroupBox3.collapseBox.IsPlus Then
-            T070WrkToggleState.SaveToggleState("420107M08P01V01", "CollapseGroupBox3", False)
+            T070WrkToggleState.SaveToggleState(FORM_ID, "CollapseGroupBox3", False)
         Else
-            T070WrkToggleState.SaveToggleState("420107M08P01V01", "CollapseGroupBox3", True)
+            T070WrkToggleState.SaveToggleState(FORM_ID, "CollapseGroupBox3", True)
         End If
 
         If CollapseGroupBox4.collapseBox.IsPlus Then
-            T070WrkToggleState.SaveToggleState("420107M08P01V01", "CollapseGroupBox4", False)
+            T070WrkToggleState.SaveToggleState(FORM_ID, "CollapseGroupBox4", False)
         Else
-            T070WrkToggleState.SaveToggleState("420107M08P01V01", "CollapseGroupBox4", True)
+            T070WrkToggleState.SaveToggleState(FORM_ID, "CollapseGroupBox4", True)
         End If
     End Sub
 
