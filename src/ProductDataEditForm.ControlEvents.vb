@@ -188,10 +188,7 @@ Partial Public Class ProductDataEditForm
                     frgGrid.Rows(argRow).Item("shohin_jyuryo") = String.Empty
                     frgGrid.Rows(argRow).Item("shohin_tanka") = String.Empty
                     frgGrid.Rows(argRow).Item("tax_rate_kbn") = String.Empty
-                    Dim msgid = "E0742019004"
-                    Dim arr(0) As String
-                    arr(0) = "子商品番号"
-                    MessageBox.Show(MessageManger.GetMessage(msgid, arr), "エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    MessageBox.Show(MessageManger.GetMessage("E0742019004", New String() {"子商品番号"}), "エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     Return False
                 End If
 
@@ -210,10 +207,7 @@ Partial Public Class ProductDataEditForm
                     ' other row. For example, rows A, B, A fail at the third row. Blank rows are
                     ' skipped, so several empty rows are allowed.
                     If list.Contains(str) Then
-                        Dim msgid = "E0742019006"
-                        ' This message takes no arguments, so an empty array is passed.
-                        Dim arr(-1) As String
-                        MessageBox.Show(MessageManger.GetMessage(msgid, arr), "エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                        MessageBox.Show(MessageManger.GetMessage("E0742019006", New String() {}), "エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
                         Return False
                     End If
 
@@ -226,9 +220,7 @@ Partial Public Class ProductDataEditForm
                 ' Length is measured on the text form, so a sign or decimal point counts. "12345"
                 ' passes and "123456" or "1234.5" fails.
                 If str.Length > 5 Then
-                    Dim msgid = "E0742019016"
-                    Dim arr(-1) As String
-                    MessageBox.Show(MessageManger.GetMessage(msgid, arr), "エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    MessageBox.Show(MessageManger.GetMessage("E0742019016", New String() {}), "エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     Return False
 
                 End If
@@ -248,8 +240,7 @@ Partial Public Class ProductDataEditForm
             Exit Sub
         End If
 
-        Dim col As Integer = e.Col
-        Select Case col
+        Select Case e.Col
             Case 2  'セットする商品のダイアログ画面 
                 Dim subForm As New SubPdtMstForm()
                 Dim subdata As ProductEntityBase.ProductRow = Nothing
@@ -291,12 +282,8 @@ Partial Public Class ProductDataEditForm
 
                 txtshohin_nm.Text = NamesubForm.RecodeData.name
 
-                Dim data As New ProductEntityBase()
-                Dim row As DataRow
-                row = ProductEntityBase.FindByPrimaryKey(NamesubForm.RecodeData.code)
-                Dim subdata As ProductEntityBase.ProductRow = Nothing
-                subdata = ProductEntityBase.GetPostRow(row)
-                service.SetFormData(subdata)
+                Dim row As DataRow = ProductEntityBase.FindByPrimaryKey(NamesubForm.RecodeData.code)
+                service.SetFormData(ProductEntityBase.GetPostRow(row))
                 ' 一時的な対処：商品マスタに消費税率区分が設定されていない場合、cmbtax_rate_kbn.SelectedValue を
                 ' 空文字列に設定する（未選択にする）
                 cmbtax_rate_kbn.SelectedValue = String.Empty

@@ -14,14 +14,13 @@ Partial Public Class ProductDataEditForm
 
     Private _hostedControls As New ArrayList
     Private Sub InitializeGrid()
-        Dim Column As Column
         Dim hdcBtn As HostedControlClass
         'Controlを削除
         For Each hdcBtn In _hostedControls
             ' The old grid buttons are disposed before new ones are made, because each call
             ' rebuilds the whole set from the current row count. Without this, the buttons from a
             ' previous call would stay attached alongside the new ones.
-            CType(hdcBtn._ctl, Button).Dispose()
+            hdcBtn._ctl.Dispose()
         Next
         _hostedControls.Clear()
         ' Row 0 gets no button. With Rows.Count = 4, rows 1 to 3 get one button each, and with
@@ -36,13 +35,11 @@ Partial Public Class ProductDataEditForm
             AddHandler newButton.Click, AddressOf FlexGridButton_Click
         Next
 
-        Column = Nothing
-        Column = CType(frgGrid.Cols("setshohin_cd"), Column)
         ' In C1FlexGrid a ComboList of "|..." keeps the cell text editable and adds an ellipsis
         ' button to the cell.
-        Column.ComboList = "|..."
+        frgGrid.Cols("setshohin_cd").ComboList = "|..."
         '消費税率区分
-        CType(frgGrid.Cols("tax_rate_kbn"), Column).DataMap = GetCodeMap("消費税率区分")
+        frgGrid.Cols("tax_rate_kbn").DataMap = GetCodeMap("消費税率区分")
     End Sub
 
 #Region "Properties"

@@ -1,10 +1,8 @@
 Option Explicit On 
 
 Imports Microsoft.VisualBasic
-Imports jp.pelrora.LabelPrintClient.Z01I01V01.Common
 Imports jp.pelrora.LabelPrintClient.Z01I01V01.Forms
 Imports jp.pelrora.LabelPrintClient.Z01I01V01.Controls
-Imports jp.pelrora.LabelPrintClient.Z01I01V01.DSUtil
 
 ''' <summary>
 ''' 420107M08P01V01(商品データ編集) - ProductDataEditForm

@@ -576,81 +576,81 @@ Public Class ProductRegistrationService
       ' If no button in a group is checked, the value stays String.Empty, the same as for the
       ' blank button.
       If .rdohorei_sbt0.Checked Then
-        horei_sbtVal = ("0")
+        horei_sbtVal = "0"
       ElseIf .rdohorei_sbt1.Checked Then
-        horei_sbtVal = ("1")
+        horei_sbtVal = "1"
       ElseIf .rdohorei_sbt2.Checked Then
-        horei_sbtVal = ("2")
+        horei_sbtVal = "2"
       ElseIf .rdohorei_sbt.Checked Then
-        horei_sbtVal = ("")
+        horei_sbtVal = ""
       End If
       row.Item("horei_sbt") = horei_sbtVal
 
       '書留保証区分(ラジオボタン)
       Dim kakitome_security_sbtVal As String = String.Empty
       If .rdokakitome_security_sbt0.Checked Then
-        kakitome_security_sbtVal = ("0")                                  '0:未指定、1:書留保証
+        kakitome_security_sbtVal = "0"                                  '0:未指定、1:書留保証
       ElseIf .rdokakitome_security_sbt1.Checked Then                      '2:書留保証(50万まで)のいずれか
-        kakitome_security_sbtVal = ("1")
+        kakitome_security_sbtVal = "1"
       ElseIf .rdokakitome_security_sbt2.Checked Then
-        kakitome_security_sbtVal = ("2")
+        kakitome_security_sbtVal = "2"
       ElseIf .rdokakitome_security_sbt.Checked Then
-        kakitome_security_sbtVal = ("")
+        kakitome_security_sbtVal = ""
       End If
       row.Item("kakitome_security_sbt") = kakitome_security_sbtVal
 
       'ワレモノ区分(ラジオボタン)
       Dim waremono_kbnVal As String = String.Empty
       If .rdowaremono_kbn0.Checked Then
-        waremono_kbnVal = ("0")
+        waremono_kbnVal = "0"
       ElseIf .rdowaremono_kbn1.Checked Then
-        waremono_kbnVal = ("1")
+        waremono_kbnVal = "1"
       ElseIf .rdowaremono_kbn.Checked Then
-        waremono_kbnVal = ("")
+        waremono_kbnVal = ""
       End If
       row.Item("waremono_kbn") = waremono_kbnVal
 
       '生物区分(ラジオボタン)
       Dim namamono_kbnVal As String = String.Empty
       If .rdonamamono_kbn0.Checked Then
-        namamono_kbnVal = ("0")
+        namamono_kbnVal = "0"
       ElseIf .rdonamamono_kbn1.Checked Then
-        namamono_kbnVal = ("1")
+        namamono_kbnVal = "1"
       ElseIf .rdonamamono_kbn.Checked Then
-        namamono_kbnVal = ("")
+        namamono_kbnVal = ""
       End If
       row.Item("namamono_kbn") = namamono_kbnVal
 
       '便類区分(ラジオボタン)
       Dim binrui_kbnVal As String = String.Empty
       If .rdobinrui_kbn0.Checked Then
-        binrui_kbnVal = ("0")
+        binrui_kbnVal = "0"
       ElseIf .rdobinrui_kbn1.Checked Then
-        binrui_kbnVal = ("1")
+        binrui_kbnVal = "1"
       ElseIf .rdobinrui_kbn.Checked Then
-        binrui_kbnVal = ("")
+        binrui_kbnVal = ""
       End If
       row.Item("binrui_kbn") = binrui_kbnVal
 
       '逆さまNG区分(ラジオボタン)
       Dim sakasama_ng_kbnVal As String = String.Empty
       If .rdosakasama_ng_kbn0.Checked Then
-        sakasama_ng_kbnVal = ("0")
+        sakasama_ng_kbnVal = "0"
       ElseIf .rdosakasama_ng_kbn1.Checked Then
-        sakasama_ng_kbnVal = ("1")
+        sakasama_ng_kbnVal = "1"
       ElseIf .rdosakasama_ng_kbn.Checked Then
-        sakasama_ng_kbnVal = ("")
+        sakasama_ng_kbnVal = ""
       End If
       row.Item("sakasama_ng_kbn") = sakasama_ng_kbnVal
 
       '下積み禁止区分(ラジオボタン)
       Dim shitadumi_ng_kbnVal As String = String.Empty
       If .rdoshitadumi_ng_kbn0.Checked Then
-        shitadumi_ng_kbnVal = ("0")
+        shitadumi_ng_kbnVal = "0"
       ElseIf .rdoshitadumi_ng_kbn1.Checked Then
-        shitadumi_ng_kbnVal = ("1")
+        shitadumi_ng_kbnVal = "1"
       ElseIf .rdoshitadumi_ng_kbn.Checked Then
-        shitadumi_ng_kbnVal = ("")
+        shitadumi_ng_kbnVal = ""
       End If
       row.Item("shitadumi_ng_kbn") = shitadumi_ng_kbnVal
 
@@ -848,22 +848,11 @@ Public Class ProductRegistrationService
       ' The success message comes after Commit, so it appears only when every step has
       ' succeeded.
       daBase.Commit()
-      'データベース文字列の取得
-      Dim messageIdI = "I0742010013"
-      ' New String(0) {} creates a one-element array, and its single entry fills the message's
-      ' only parameter.
-      Dim messageParamsI As String() = New String(0) {}
-      messageParamsI(0) = "商品"
-      'データベース数値文字列の取得
-      MessageBox.Show(MessageManger.GetMessage(messageIdI, messageParamsI), "情報", MessageBoxButtons.OK, MessageBoxIcon.Information)
+      MessageBox.Show(MessageManger.GetMessage("I0742010013", New String() {"商品"}), "情報", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
     Catch ex As Exception
-      'データベース文字列の取得
-      Dim messageIdE = "E0742019013"
-      Dim messageParamsE As String() = New String(0) {}
-      messageParamsE(0) = "商品"
       '更新に失敗しましたダイアログ表示
-      MessageBox.Show(MessageManger.GetMessage(messageIdE, messageParamsE), "情報", MessageBoxButtons.OK, MessageBoxIcon.Error)
+      MessageBox.Show(MessageManger.GetMessage("E0742019013", New String() {"商品"}), "情報", MessageBoxButtons.OK, MessageBoxIcon.Error)
       'ロールバック
       daBase.Rollback()
     End Try
@@ -901,22 +890,13 @@ Public Class ProductRegistrationService
       Ent.InsertSetData(daBase, dtGrid)
 
       daBase.Commit()
-      'データベース文字列の取得
-      Dim messageIdI = "I0742010013"
-      Dim messageParamsI As String() = New String(0) {}
-      messageParamsI(0) = "商品"
-      'データベース数値文字列の取得
-      MessageBox.Show(MessageManger.GetMessage(messageIdI, messageParamsI), "情報", MessageBoxButtons.OK, MessageBoxIcon.Information)
+      MessageBox.Show(MessageManger.GetMessage("I0742010013", New String() {"商品"}), "情報", MessageBoxButtons.OK, MessageBoxIcon.Information)
       ' Only a committed insert tells the calling screen OK.
       m_form.DialogResult = DialogResult.OK
 
     Catch ex As Exception
-      'データベース文字列の取得
-      Dim messageIdE = "E0742019013"
-      Dim messageParamsE As String() = New String(0) {}
-      messageParamsE(0) = "商品"
       '更新に失敗しましたダイアログ表示
-      MessageBox.Show(MessageManger.GetMessage(messageIdE, messageParamsE), "情報", MessageBoxButtons.OK, MessageBoxIcon.Error)
+      MessageBox.Show(MessageManger.GetMessage("E0742019013", New String() {"商品"}), "情報", MessageBoxButtons.OK, MessageBoxIcon.Error)
       'ロールバック
       daBase.Rollback()
     End Try
