@@ -1,7 +1,7 @@
 Imports jp.pelrora.LabelPrintClient.Z01I01V01.Configuration
 Imports Xunit
 
-''' <summary>Job 7: the staged products edited page by page (mode 2).</summary>
+''' <summary>The staged products edited page by page (mode 2).</summary>
 Public Class EditModeTests
 
     ''' <summary>Stores P1, P2 and the set S1 (P1 x2, P2 x3) in the given group, and stages them as pages 0, 1, 2.</summary>

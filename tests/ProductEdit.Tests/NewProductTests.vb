@@ -1,7 +1,7 @@
 Imports jp.pelrora.LabelPrintClient.Z01I01V01.Configuration
 Imports Xunit
 
-''' <summary>Jobs 2 and 3: a new single product, and the checks on 登録.</summary>
+''' <summary>A new single product, and the checks on 登録.</summary>
 Public Class NewProductTests
 
     Private Shared Sub Fill(ByVal form As jp.pelrora.LabelPrintClient.ProductEdit.ProductDataEditForm, ByVal code As String)

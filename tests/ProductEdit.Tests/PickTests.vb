@@ -1,7 +1,7 @@
 Imports jp.pelrora.LabelPrintClient.Z01I01V01.Entity
 Imports Xunit
 
-''' <summary>Job 6: the 商品コード ▼ button fills the form from a stored product.</summary>
+''' <summary>The 商品コード ▼ button fills the form from a stored product.</summary>
 Public Class PickTests
 
     <Fact>

@@ -2,7 +2,7 @@ Imports jp.pelrora.LabelPrintClient.ProductEdit
 Imports jp.pelrora.LabelPrintClient.Z01I01V01.Configuration
 Imports Xunit
 
-''' <summary>Jobs 8 to 11: group boxes, the 冷凍 rule, キャンセル and the calling screen's dialog.</summary>
+''' <summary>Group boxes, the 冷凍 rule, キャンセル and the calling screen's dialog.</summary>
 Public Class ScreenTests
 
     <Fact>

@@ -1,6 +1,6 @@
 Imports Xunit
 
-''' <summary>Jobs 4 and 5: a set product entered through the component grid.</summary>
+''' <summary>A set product entered through the component grid.</summary>
 Public Class SetProductTests
 
     Private Shared Function OpenSetInput() As jp.pelrora.LabelPrintClient.ProductEdit.ProductDataEditForm

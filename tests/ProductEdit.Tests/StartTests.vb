@@ -1,6 +1,6 @@
 Imports Xunit
 
-''' <summary>Job 1: the screen opens with its header, mode label and code lists.</summary>
+''' <summary>The screen opens with its header, mode label and code lists.</summary>
 Public Class StartTests
 
     <Fact>

@@ -82,7 +82,7 @@ Public Module Ui
         Return WithDialogs(action, Sub(f) f.DialogResult = result)
     End Function
 
-    ''' <summary>The ids of the messages, found by their text (Z01I01V01 Messages.txt).</summary>
+    ''' <summary>The text of a message id, with its arguments filled in (Z01I01V01 Messages.txt).</summary>
     Public Function Msg(ByVal id As String, ParamArray args() As String) As String
         Return jp.pelrora.LabelPrintClient.Z01I01V01.Utility.MessageManger.GetMessage(id, args)
     End Function
