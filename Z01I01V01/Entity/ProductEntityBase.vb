@@ -45,9 +45,6 @@ Namespace Entity
             Public tax_rate_kbn As String
         End Class
 
-        Public Sub New()
-        End Sub
-
         ''' <summary>所有範囲の商品（商品コード順）</summary>
         Public Shared Function FindAll() As DataTable
             Return Find(String.Empty, Nothing)
